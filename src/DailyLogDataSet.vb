@@ -1,0 +1,2 @@
+Partial Class DailyLogDataSet
+End Class
