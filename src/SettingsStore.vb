@@ -1,0 +1,35 @@
+''' <summary>
+''' Loads the settings arrays from K9Settings and UserSettings (one row per array slot) and
+''' writes them back.
+''' </summary>
+Public Module SettingsStore
+
+    Public Sub loadSettings(ByVal userId As Integer)
+        Using conn = ConnectK95()
+            For Each row As DataRow In GetTable(conn, "SELECT Set_Index, Set_Str, Set_Bln, Set_Dte FROM K9Settings").Rows
+                Dim i As Integer = CInt(row("Set_Index"))
+                strK9Settings(i) = row("Set_Str").ToString()
+                blnK9Settings(i) = Not IsDBNull(row("Set_Bln")) AndAlso CBool(row("Set_Bln"))
+                If Not IsDBNull(row("Set_Dte")) Then dteK9Settings(i) = CDate(row("Set_Dte"))
+            Next
+            For Each row As DataRow In GetTable(conn, "SELECT Set_Index, Set_Str, Set_Bln FROM UserSettings WHERE User_ID = @p0", userId).Rows
+                Dim i As Integer = CInt(row("Set_Index"))
+                strUser(i) = row("Set_Str").ToString()
+                blnUser(i) = Not IsDBNull(row("Set_Bln")) AndAlso CBool(row("Set_Bln"))
+            Next
+        End Using
+    End Sub
+
+    Public Sub updateSettingsInDb()
+        Using conn = ConnectK95()
+            Using tx = conn.BeginTransaction()
+                For i As Integer = 0 To strK9Settings.Length - 1
+                    Execute(conn, "INSERT OR REPLACE INTO K9Settings (Set_Index, Set_Str, Set_Bln, Set_Dte) VALUES (@p0, @p1, @p2, @p3)", i, strK9Settings(i), blnK9Settings(i), If(dteK9Settings(i) = Date.MinValue, Nothing, CType(dteK9Settings(i), Object)))
+                    Execute(conn, "INSERT OR REPLACE INTO UserSettings (User_ID, Set_Index, Set_Str, Set_Bln) VALUES (@p0, @p1, @p2, @p3)", CInt(strUser(14)), i, strUser(i), blnUser(i))
+                Next
+                tx.Commit()
+            End Using
+        End Using
+    End Sub
+
+End Module
