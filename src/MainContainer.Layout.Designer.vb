@@ -140,13 +140,14 @@ Partial Class MainContainer
         For Each toolButton As System.Windows.Forms.Control In Me.TableLayoutPanel1.Controls
             toolButton.AutoSize = True
         Next
-        Me.AgencyLabel.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.AgencyLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.AgencyLabel.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AgencyLabel.Height = 24
+        Me.AgencyLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.AgencyLabel.Font = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
         Me.ElContainer1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.ElContainer1.Height = 38
-        Me.ElContainer1.Controls.Add(Me.AgencyLabel)
+        Me.ElContainer1.Height = 62
         Me.ElContainer1.Controls.Add(Me.TableLayoutPanel1)
+        Me.ElContainer1.Controls.Add(Me.AgencyLabel)
 
         'Main list and options (left column)
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
