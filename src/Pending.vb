@@ -125,12 +125,6 @@ Public Class Forum
     Inherits Form
 End Class
 
-'Issue 10: weather.
-Public Module WeatherFeed
-    Public Sub getWeatherForNow(ByVal locationCode As String, ByVal city As String)
-    End Sub
-End Module
-
 'Issue 11: GPS.
 Public Module GpsUnit
     Public Function GPSstartConnection(ByVal statusLabel As ELLabel, ByVal baudRate As Integer, ByVal portName As String) As Boolean
