@@ -124,17 +124,3 @@ End Class
 Public Class Forum
     Inherits Form
 End Class
-
-'Issue 11: GPS.
-Public Module GpsUnit
-    Public Function GPSstartConnection(ByVal statusLabel As ELLabel, ByVal baudRate As Integer, ByVal portName As String) As Boolean
-        Return False
-    End Function
-    Public Sub disconnectFromGPS(ByVal statusLabel As ELLabel, ByVal text As String)
-    End Sub
-    Public Sub clearGPSdata(ByVal portName As String)
-    End Sub
-End Module
-Public Class GPS
-    Inherits Form
-End Class
