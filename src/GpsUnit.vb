@@ -21,6 +21,8 @@ Public Module GpsUnit
             GPSPort.BaudRate = baudRate
             showStatus(statusLabel, "Opening GPS port " & GPSPort.PortName)
             openGPSPort()
+            ' Sentences left waiting in the port from before don't count as an answer.
+            GPSPort.DiscardInBuffer()
             showStatus(statusLabel, "Waiting for the GPS unit")
             readUntil("$GP", 3)
             showStatus(statusLabel, "GPS unit connected")

@@ -128,7 +128,12 @@ Public Class GpsTests
         Assert.DoesNotThrow(Sub() clearGPSdata(GPSPort.PortName))
         Assert.That(GPSPort.IsOpen, Iz.False)
 
-        Assert.That(GPSstartConnection(main.AgencyLabel, 115200, QuietPort), Iz.False)
+        Using unit As New FileStream(QuietPort & "-unit", FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
+            Dim oldSentence() As Byte = Text.Encoding.ASCII.GetBytes("$GPRMC,080000.00,V,,,,,,,141226,,,N*7A" & vbCrLf)
+            unit.Write(oldSentence, 0, oldSentence.Length)
+        End Using
+        Threading.Thread.Sleep(300)
+        Assert.That(GPSstartConnection(main.AgencyLabel, 115200, QuietPort), Iz.False, "an old sentence is no answer")
         Assert.That(GPSPort.IsOpen, Iz.False)
         Assert.That(main.AgencyLabel.Text, Does.StartWith("No answer"))
         Assert.Throws(Of TimeoutException)(Sub() clearGPSdata(QuietPort))
