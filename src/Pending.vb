@@ -1,12 +1,6 @@
 'Bare declarations of what later issues fill; each issue removes its own part.
 Imports Klik.Windows.Forms.v1.EntryLib
 
-'Issue 3: the start.
-Public Module Logger
-    Public Sub LogError(ByVal ex As Exception)
-    End Sub
-End Module
-
 'Issue 4: the dashboard.
 Public Module ListFiller
     Public Sub fillMainList(ByVal list As ELListBox)
