@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Loads the settings arrays from K9Settings and UserSettings (one row per array slot) and
-''' writes them back.
+''' writes them back. The seven splitter distances are kept in the user's slots 20..26.
 ''' </summary>
 Public Module SettingsStore
 
@@ -18,9 +18,23 @@ Public Module SettingsStore
                 blnUser(i) = Not IsDBNull(row("Set_Bln")) AndAlso CBool(row("Set_Bln"))
             Next
         End Using
+        SplitContainer1Dist = Val(strUser(20))
+        SplitContainer5Dist = Val(strUser(21))
+        SplitContainer7Dist = Val(strUser(22))
+        SplitContainer8Dist = Val(strUser(23))
+        SplitContainer9Dist = Val(strUser(24))
+        SplitContainer10Dist = Val(strUser(25))
+        SplitContainer11Dist = Val(strUser(26))
     End Sub
 
     Public Sub updateSettingsInDb()
+        strUser(20) = CStr(SplitContainer1Dist)
+        strUser(21) = CStr(SplitContainer5Dist)
+        strUser(22) = CStr(SplitContainer7Dist)
+        strUser(23) = CStr(SplitContainer8Dist)
+        strUser(24) = CStr(SplitContainer9Dist)
+        strUser(25) = CStr(SplitContainer10Dist)
+        strUser(26) = CStr(SplitContainer11Dist)
         Using conn = ConnectK95()
             Using tx = conn.BeginTransaction()
                 For i As Integer = 0 To strK9Settings.Length - 1
