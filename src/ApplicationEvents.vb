@@ -34,7 +34,8 @@ Namespace My
                 strK9Settings(28) = CStr(Val(strK9Settings(28)) + 1)
                 updateSettingsInDb()
             End If
-            defColor = My.Settings.DefColor
+            ' Mono saves a colour never chosen as empty; SteelBlue (the global's start value) stays then.
+            If Not My.Settings.DefColor.IsEmpty Then defColor = My.Settings.DefColor
         End Sub
 
     End Class
