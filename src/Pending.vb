@@ -68,22 +68,6 @@ Public Class K9Exp
     Inherits Form
 End Class
 
-'Issue 7: database tools and local backup.
-Public Module DbTools
-    Public Sub renumberRecords()
-    End Sub
-    Public Sub updateBlanks()
-    End Sub
-    Public Sub updateArrestCounts()
-    End Sub
-    Public Sub insertSubstantiationProf(ByVal showMessage As Boolean)
-    End Sub
-    Public Sub updateBlankActDates()
-    End Sub
-    Public Sub fullBak(ByVal quiet As Boolean)
-    End Sub
-End Module
-
 'Issue 8: export and transfer.
 Public Class ExportManager
     Inherits Form
