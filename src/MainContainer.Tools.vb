@@ -37,4 +37,18 @@ Partial Public Class MainContainer
         End Try
     End Sub
 
+    ''' <summary>The USB form with the kind (backup or export file) left for the user to pick.</summary>
+    Private Sub USBToolsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles USBToolsToolStripMenuItem.Click
+        If isRegistered = False AndAlso Val(strK9Settings(28)) > 50 Then
+            MessageBox.Show("Please register your software to continue using this functionality.")
+            Exit Sub
+        End If
+        clearMainScreenImage()
+        usbExportCreatorType = ""
+        Dim usbForm As New USBexportFile
+        usbForm.ShowDialog()
+        usbForm.Dispose()
+        imageSetup()
+    End Sub
+
 End Class

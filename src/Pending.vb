@@ -68,26 +68,6 @@ Public Class K9Exp
     Inherits Form
 End Class
 
-'Issue 8: export and transfer.
-Public Class ExportManager
-    Inherits Form
-    Friend cbxCloseOnComplete As New CheckBox
-End Class
-Public Class USBexportFile
-    Inherits Form
-End Class
-Public Class dogExport
-    Inherits Form
-End Class
-Public Class conversionUtil
-    Inherits Form
-    Friend ElTab1 As New ELTab
-End Class
-Public Module ListTransfer
-    Public Sub ImportServerListData(ByVal fileName As String, ByVal statusLabel As ELLabel)
-    End Sub
-End Module
-
 'Issue 9: online resources.
 Public Module OnlineResources
     Public Function onlineResMode() As Integer
