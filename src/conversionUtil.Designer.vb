@@ -12,6 +12,7 @@ Partial Class conversionUtil
     Friend WithEvents txtFile As System.Windows.Forms.TextBox
     Friend WithEvents btnBrowse As System.Windows.Forms.Button
     Friend WithEvents btnImport As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents lblResult As System.Windows.Forms.Label
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
 
@@ -31,6 +32,7 @@ Partial Class conversionUtil
         Me.txtFile = New System.Windows.Forms.TextBox()
         Me.btnBrowse = New System.Windows.Forms.Button()
         Me.btnImport = New System.Windows.Forms.Button()
+        Me.btnClose = New System.Windows.Forms.Button()
         Me.lblResult = New System.Windows.Forms.Label()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
         Me.SuspendLayout()
@@ -45,10 +47,14 @@ Partial Class conversionUtil
         Me.btnImport.Location = New System.Drawing.Point(326, 76)
         Me.btnImport.Size = New System.Drawing.Size(85, 27)
         Me.btnImport.Text = "Import"
+        Me.btnClose.Location = New System.Drawing.Point(326, 112)
+        Me.btnClose.Size = New System.Drawing.Size(85, 27)
+        Me.btnClose.Text = "Close"
+        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.lblResult.Location = New System.Drawing.Point(10, 112)
-        Me.lblResult.Size = New System.Drawing.Size(400, 40)
+        Me.lblResult.Size = New System.Drawing.Size(310, 40)
         Me.OpenFileDialog1.Filter = "CSV files (*.csv)|*.csv|All files (*.*)|*.*"
-        Me.ElTabPage4.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblFile, Me.txtFile, Me.btnBrowse, Me.btnImport, Me.lblResult})
+        Me.ElTabPage4.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblFile, Me.txtFile, Me.btnBrowse, Me.btnImport, Me.btnClose, Me.lblResult})
         Me.ElTab1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ElTab1.Controls.Add(Me.ElTabPage1)
         Me.ElTab1.Controls.Add(Me.ElTabPage2)
@@ -57,6 +63,7 @@ Partial Class conversionUtil
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(430, 200)
         Me.Controls.Add(Me.ElTab1)
+        Me.CancelButton = Me.btnClose
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
