@@ -62,42 +62,6 @@ Public Class K9Exp
     Inherits Form
 End Class
 
-'Issue 7: database tools and local backup.
-Public Module DbTools
-    Public Sub renumberRecords()
-    End Sub
-    Public Sub updateBlanks()
-    End Sub
-    Public Sub updateArrestCounts()
-    End Sub
-    Public Sub insertSubstantiationProf(ByVal showMessage As Boolean)
-    End Sub
-    Public Sub updateBlankActDates()
-    End Sub
-    Public Sub fullBak(ByVal quiet As Boolean)
-    End Sub
-End Module
-
-'Issue 8: export and transfer.
-Public Class ExportManager
-    Inherits Form
-    Friend cbxCloseOnComplete As New CheckBox
-End Class
-Public Class USBexportFile
-    Inherits Form
-End Class
-Public Class dogExport
-    Inherits Form
-End Class
-Public Class conversionUtil
-    Inherits Form
-    Friend ElTab1 As New ELTab
-End Class
-Public Module ListTransfer
-    Public Sub ImportServerListData(ByVal fileName As String, ByVal statusLabel As ELLabel)
-    End Sub
-End Module
-
 'Issue 9: online resources.
 Public Module OnlineResources
     Public Function onlineResMode() As Integer
