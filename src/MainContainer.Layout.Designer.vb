@@ -184,7 +184,6 @@ Partial Class MainContainer
         Me.rdoShow.Text = "Show dashboard"
         Me.rdoShow.Location = New System.Drawing.Point(8, 18)
         Me.rdoShow.AutoSize = True
-        Me.rdoShow.Checked = True
         Me.rdoHide.Text = "Hide dashboard (show image)"
         Me.rdoHide.Location = New System.Drawing.Point(8, 40)
         Me.rdoHide.AutoSize = True

@@ -7,34 +7,6 @@ Public Module Logger
     End Sub
 End Module
 
-'Issue 4: the dashboard.
-Public Module ListFiller
-    Public Sub fillMainList(ByVal list As ELListBox)
-    End Sub
-    Public Sub fillSoftwareUsageList(ByVal label As ELRichLabel)
-    End Sub
-    Public Sub fillLinksData(ByVal list As ELListBox)
-    End Sub
-End Module
-Public Module formFunctions
-    Public Sub SetTextBoxStyles(ByVal form As Control, ByVal color As Color)
-    End Sub
-    Public Sub setListBoxColors(ByVal form As Control, ByVal color As Color)
-    End Sub
-    Public Sub setRichLabelColors(ByVal form As Control, ByVal color As Color)
-    End Sub
-End Module
-Partial Public Class MainContainer
-    Private Sub RefreshRecent()
-    End Sub
-    Private Sub setMainScreenColors()
-    End Sub
-    Private Sub showHideDashboard()
-    End Sub
-    Private Sub clearMainScreenImage()
-    End Sub
-End Class
-
 'Issue 5: the record screens.
 Public Class RecsForm
     Inherits Form
