@@ -113,6 +113,7 @@ Partial Public Class MainContainer
             If rdoShow.Checked = True Then
                 ElContainer3.BackgroundImageStyle.Alpha = 0
             Else
+                ElContainer3.BackgroundImageStyle.Alpha = 65
                 If cbxUseCustomImage.Checked = True Then
                     ' And evaluates both sides, but File.Exists returns False for an empty path,
                     ' so an unset slot falls through to the default logo without an exception.
@@ -132,7 +133,6 @@ Partial Public Class MainContainer
                     ElContainer3.BackgroundImageStyle.ImageSize = New System.Drawing.Size(400, 300)
                     ElContainer3.BackgroundImageStyle.FilterColor = defColor
                 End If
-                ElContainer3.BackgroundImageStyle.Alpha = 65
             End If
         Catch ex As Exception
             ElContainer3.BackgroundImageStyle.Image = My.Resources.K9LogoGryWhiSm

@@ -613,7 +613,7 @@ Partial Public Class MainContainer
             ' Right 1 governs both the colour scheme and the custom image panel. The choice is
             ' saved through My.Settings.
             defColor = Color.FromArgb(-2710999)
-            defColor = defColor
+            My.Settings.DefColor = defColor
             My.Settings.Save()
             setMainScreenColors()
 
