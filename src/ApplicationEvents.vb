@@ -16,6 +16,7 @@ Namespace My
             loadSettings(1)
             strUser(0) = "admin"
             defColor = My.Settings.DefColor
+            connectOnlineStore()
         End Sub
 
     End Class

@@ -104,27 +104,6 @@ Public Module ListTransfer
     End Sub
 End Module
 
-'Issue 9: online resources.
-Public Module OnlineResources
-    Public Function onlineResMode() As Integer
-        Return 3
-    End Function
-    Public Sub DownloadOnlineListData(ByVal quiet As Boolean, ByVal statusLabel As ELLabel)
-    End Sub
-    Public Sub checkForUpdates(ByVal networkCheck As Boolean, ByVal updaterFound As Boolean)
-    End Sub
-    Public Sub FTPUpload(ByVal file As IO.FileInfo, ByVal progress As ELProgress, ByVal url As String)
-    End Sub
-End Module
-Public Class OnlinelistMaint
-    Inherits Form
-    Friend ElTabPage1 As New ELTabPage, ElTabPage2 As New ELTabPage, ElTabPage3 As New ELTabPage, ElTabPage4 As New ELTabPage
-    Friend ElLabel6 As New ELLabel
-End Class
-Public Class Forum
-    Inherits Form
-End Class
-
 'Issue 10: weather.
 Public Module WeatherFeed
     Public Sub getWeatherForNow(ByVal locationCode As String, ByVal city As String)
