@@ -44,16 +44,7 @@ Public Class OnlineTests
     Public Sub ForumListsRefusesABlankPostAndTakesAPost()
         Dim shown As New List(Of String)
         'Posted, so that the driver answers the refusal's message box while the forum is open.
-        Using d As New DialogDriver(Sub(f) f.BeginInvoke(New Action(Sub()
-                                                                          Dim forum As Forum = CType(f, Forum)
-                                                                          shown.AddRange(forum.lstPosts.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
-                                                                          forum.txtNewPost.Text = "  "
-                                                                          forum.btnPost.PerformClick()
-                                                                          forum.txtNewPost.Text = "Tracking day on Friday."
-                                                                          forum.btnPost.PerformClick()
-                                                                          shown.Add(forum.lstPosts.Items(0).ToString())
-                                                                          forum.Close()
-                                                                      End Sub)))
+        Using d As New DialogDriver(Sub(f) f.BeginInvoke(New Action(Sub() UseForum(CType(f, Forum), shown))))
             main.btnUserForum.PerformClick()
             Assert.That(d.Messages, Iz.EqualTo({"Please type a message before posting."}))
         End Using
@@ -64,6 +55,16 @@ Public Class OnlineTests
             Assert.That(row("Agency_ID"), Iz.EqualTo("AG1001"))
             Assert.That(CDate(row("Post_Date")), Iz.EqualTo(Date.Now).Within(TimeSpan.FromMinutes(1)))
         End Using
+    End Sub
+
+    Private Shared Sub UseForum(ByVal forum As Forum, ByVal shown As List(Of String))
+        shown.AddRange(forum.lstPosts.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
+        forum.txtNewPost.Text = "  "
+        forum.btnPost.PerformClick()
+        forum.txtNewPost.Text = "Tracking day on Friday."
+        forum.btnPost.PerformClick()
+        shown.Add(forum.lstPosts.Items(0).ToString())
+        forum.Close()
     End Sub
 
     <Test>
