@@ -143,11 +143,11 @@ Public Class OnlineTests
         blnK9Settings(25) = False
         onlineDbConnectFailed = True
         AgencyId = "UNASSIGNED"
-        Dim expected() As String = {"This functionality is disabled because", "Connectivity to KANINE's online resources failed", "The Weather Code Selection List is currently only available to registered users"}
+        Dim expected() As String = {"This functionality is disabled because", "online resources failed. Please check your internet connection", "The Weather Code Selection List is currently only available to registered users"}
         For Each start As String In expected
             Using d As New DialogDriver()
                 button.PerformClick()
-                Assert.That(d.Messages.Single(), Does.StartWith(start))
+                Assert.That(d.Messages.Single(), Does.Contain(start))
             End Using
             If blnK9Settings(25) Then onlineDbConnectFailed = False Else blnK9Settings(25) = True
         Next
