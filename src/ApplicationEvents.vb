@@ -36,6 +36,7 @@ Namespace My
             End If
             ' Mono saves a colour never chosen as empty; SteelBlue (the global's start value) stays then.
             If Not My.Settings.DefColor.IsEmpty Then defColor = My.Settings.DefColor
+            connectOnlineStore()
         End Sub
 
     End Class
