@@ -35,15 +35,6 @@ Partial Public Class MainContainer
     End Sub
 End Class
 
-'Issue 5: the record screens.
-Public Class RecsForm
-    Inherits Form
-End Class
-Public Class RecordStarter
-    Inherits Form
-    Friend cboRecordType As New ComboBox
-End Class
-
 'Issue 6: the maintenance screens.
 Public Class profiles
     Inherits Form
