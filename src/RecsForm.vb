@@ -88,7 +88,7 @@ Partial Public Class RecsForm
                 groups(n).Text = relation.RelationName.Replace("{9529804F-6FE9-41AD-A664-438D20F53D3C}", "Citations")
                 ShowColumns(grids(n), relation.ChildTable)
                 grids(n).Tag = relation
-                grids(n).DataSource = New BindingSource()
+                grids(n).DataSource = New BindingSource(relation.ChildTable, "")
                 n += 1
             Next
             ShowDetails()
@@ -172,7 +172,7 @@ Partial Public Class RecsForm
         For Each grid As DataGridView In New DataGridView() {grdDetail1, grdDetail2}
             If grid.Tag Is Nothing Then Continue For
             Dim current As DataRowView = TryCast(recBinding.Current, DataRowView)
-            CType(grid.DataSource, BindingSource).DataSource = If(current Is Nothing, Nothing, current.CreateChildView(CType(grid.Tag, DataRelation)))
+            If current IsNot Nothing Then CType(grid.DataSource, BindingSource).DataSource = current.CreateChildView(CType(grid.Tag, DataRelation))
         Next
     End Sub
 
@@ -209,8 +209,8 @@ Partial Public Class RecsForm
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
-            recBinding.EndEdit()
-            For Each grid As DataGridView In New DataGridView() {grdDetail1, grdDetail2}
+            For Each grid As DataGridView In New DataGridView() {grdRecords, grdDetail1, grdDetail2}
+                grid.EndEdit()
                 If grid.DataSource IsNot Nothing Then CType(grid.DataSource, BindingSource).EndEdit()
             Next
             'The records go first, so that new child rows carry their record's stored id.

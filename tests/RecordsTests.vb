@@ -32,11 +32,11 @@ Public Class RecordsTests
         Return CType(CType(f, RecsForm).recBinding.Current, DataRowView).Row
     End Function
 
-    'Clicks an add button of a screen; the row added is the current one of its grid.
-    Private Shared Function AddRow(ByVal button As Button) As DataRow
+    'Clicks an add button of a screen and gives the grid row of the row added.
+    Private Shared Function AddRow(ByVal button As Button) As DataGridViewRow
         button.PerformClick()
-        Dim rows = CType(CType(button.Tag, DataGridView).DataSource, BindingSource)
-        Return CType(rows.Current, DataRowView).Row
+        Dim grid = CType(button.Tag, DataGridView)
+        Return grid.Rows(CType(grid.DataSource, BindingSource).Position)
     End Function
 
     'Begun after the step returns, so that an error message box would be answered (and kept).
@@ -63,10 +63,10 @@ Public Class RecordsTests
         Dim seen As New List(Of String)
         Dim d = OpenEntry(key, Sub(f)
                                    seen.AddRange(Shown(f, textColumn))
-                                   Dim records = CType(f, RecsForm).recBinding
-                                   CType(records(0), DataRowView)(textColumn) = "changed"
-                                   records.RemoveAt(1)
-                                   AddRow(CType(f, RecsForm).btnNew)(textColumn) = "added"
+                                   Dim form = CType(f, RecsForm)
+                                   form.grdRecords.Rows(0).Cells(textColumn).Value = "changed"
+                                   form.recBinding.RemoveAt(1)
+                                   AddRow(form.btnNew).Cells(textColumn).Value = "added"
                                    SaveAndClose(f)
                                End Sub)
         OpenEntry(key, Sub(f)
@@ -196,8 +196,8 @@ Public Class RecordsTests
         FreshDatabase()
         Dim d = OpenEntry("LOG", Sub(f)
                                      Dim form = CType(f, RecsForm)
-                                     AddRow(form.btnNew)("Log_Entry") = "stop"
-                                     AddRow(form.btnAddDetail1)("Cite_Number") = "C1"
+                                     AddRow(form.btnNew).Cells("Log_Entry").Value = "stop"
+                                     AddRow(form.btnAddDetail1).Cells("Cite_Number").Value = "C1"
                                      SaveAndClose(f)
                                  End Sub)
         Dim cite = Query("SELECT Cite_Number, Log_Entry, User_Id FROM Cite JOIN Log ON Cite.Log_ID = Log.Log_ID", True)
@@ -207,14 +207,14 @@ Public Class RecordsTests
         d = OpenEntry("USAGE", Sub(f)
                                    Dim form = CType(f, RecsForm)
                                    AddRow(form.btnNew)
-                                   AddRow(form.btnAddDetail1)
-                                   AddRow(form.btnAddDetail2)
+                                   AddRow(form.btnAddDetail1).Cells("Act_Type").Value = "Search"
+                                   AddRow(form.btnAddDetail2).Cells("Sus_Name").Value = "Doe"
                                    SaveAndClose(f)
                                End Sub)
         Assert.That(d.Messages, Iz.Empty)
         Dim useId = Query("SELECT Use_ID FROM Usage").Rows(0)(0)
-        Assert.That(Query("SELECT Rec_Type, Rec_ID FROM Activity").Rows(0).ItemArray, Iz.EqualTo({"U", useId}))
-        Assert.That(Query("SELECT Use_ID, Sus_Arrested FROM Suspect").Rows(0).ItemArray, Iz.EqualTo({useId, "NO"}))
+        Assert.That(Query("SELECT Rec_Type, Rec_ID, Act_Type FROM Activity").Rows(0).ItemArray, Iz.EqualTo({"U", useId, "Search"}))
+        Assert.That(Query("SELECT Use_ID, Sus_Name, Sus_Arrested FROM Suspect").Rows(0).ItemArray, Iz.EqualTo({useId, "Doe", "NO"}))
     End Sub
 
 End Class
