@@ -14,6 +14,11 @@ Partial Class RecsForm
     Friend WithEvents btnNew As System.Windows.Forms.Button
     Friend WithEvents btnAddDetail1 As System.Windows.Forms.Button
     Friend WithEvents btnAddDetail2 As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteDetail1 As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteDetail2 As System.Windows.Forms.Button
+    Friend WithEvents FlowLayoutPanel2 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents FlowLayoutPanel3 As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents recBinding As System.Windows.Forms.BindingSource
     Private components As System.ComponentModel.IContainer
 
@@ -45,28 +50,43 @@ Partial Class RecsForm
         Me.btnNew = New System.Windows.Forms.Button()
         Me.btnAddDetail1 = New System.Windows.Forms.Button()
         Me.btnAddDetail2 = New System.Windows.Forms.Button()
+        Me.btnDelete = New System.Windows.Forms.Button()
+        Me.btnDeleteDetail1 = New System.Windows.Forms.Button()
+        Me.btnDeleteDetail2 = New System.Windows.Forms.Button()
+        Me.FlowLayoutPanel2 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.FlowLayoutPanel3 = New System.Windows.Forms.FlowLayoutPanel()
 
         Me.grdRecords.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdDetail1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdDetail2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grpDetail1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grpDetail2.Dock = System.Windows.Forms.DockStyle.Fill
-        'Rows are added by the New and Add buttons (each button's Tag is its grid).
+        'Rows are added and deleted by the buttons (each button's Tag is its grid).
         For Each grid As System.Windows.Forms.DataGridView In New System.Windows.Forms.DataGridView() {Me.grdRecords, Me.grdDetail1, Me.grdDetail2}
             grid.AllowUserToAddRows = False
         Next
         Me.btnNew.Text = "New"
         Me.btnNew.Tag = Me.grdRecords
+        Me.btnDelete.Text = "Delete"
+        Me.btnDelete.Tag = Me.grdRecords
         Me.btnAddDetail1.Text = "Add"
         Me.btnAddDetail1.Tag = Me.grdDetail1
-        Me.btnAddDetail1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.btnDeleteDetail1.Text = "Delete"
+        Me.btnDeleteDetail1.Tag = Me.grdDetail1
         Me.btnAddDetail2.Text = "Add"
         Me.btnAddDetail2.Tag = Me.grdDetail2
-        Me.btnAddDetail2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.btnDeleteDetail2.Text = "Delete"
+        Me.btnDeleteDetail2.Tag = Me.grdDetail2
+        Me.FlowLayoutPanel2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.FlowLayoutPanel2.AutoSize = True
+        Me.FlowLayoutPanel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnAddDetail1, Me.btnDeleteDetail1})
+        Me.FlowLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.FlowLayoutPanel3.AutoSize = True
+        Me.FlowLayoutPanel3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnAddDetail2, Me.btnDeleteDetail2})
         Me.grpDetail1.Controls.Add(Me.grdDetail1)
-        Me.grpDetail1.Controls.Add(Me.btnAddDetail1)
+        Me.grpDetail1.Controls.Add(Me.FlowLayoutPanel2)
         Me.grpDetail2.Controls.Add(Me.grdDetail2)
-        Me.grpDetail2.Controls.Add(Me.btnAddDetail2)
+        Me.grpDetail2.Controls.Add(Me.FlowLayoutPanel3)
 
         Me.SplitContainer2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SplitContainer2.Panel1.Controls.Add(Me.grpDetail1)
@@ -82,7 +102,7 @@ Partial Class RecsForm
         Me.FlowLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.FlowLayoutPanel1.AutoSize = True
         Me.FlowLayoutPanel1.FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft
-        Me.FlowLayoutPanel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnClose, Me.btnSave, Me.btnNew})
+        Me.FlowLayoutPanel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnClose, Me.btnSave, Me.btnDelete, Me.btnNew})
 
         'RecsForm
         Me.SuspendLayout()

@@ -20,8 +20,8 @@ Partial Public Class RecsForm
     Private screen As String()
     Private conn As SqliteConnection
     Private data As DataSet
-    'Columns picked from a list: list, display member, value member.
-    Private ReadOnly combos As New Dictionary(Of String, Object())
+    'Columns picked from a list of values.
+    Private ReadOnly combos As New Dictionary(Of String, String())
 
     ''' <summary>
     ''' The next record number of the signed-in user: one above the highest saved, and above the
@@ -58,7 +58,7 @@ Partial Public Class RecsForm
                 Using adapter As New SqliteDataAdapter(NewCommand(conn, "SELECT * FROM LogType ORDER BY LogType_Type"))
                     adapter.Fill(data, "LogType")
                 End Using
-                combos("Log_EntryType") = New Object() {data.Tables("LogType"), "LogType_Type", "LogType_Type"}
+                combos("Log_EntryType") = data.Tables("LogType").Rows.Cast(Of DataRow)().Select(Function(r) r("LogType_Type").ToString()).ToArray()
             Else
                 conn = ConnectK95()
                 data = New DataSet()
@@ -72,9 +72,8 @@ Partial Public Class RecsForm
                 End If
                 If recsScreenIndex = 0 Then
                     data.Relations.Add("Suspects", main.Columns(0), Fill("Suspect", "SELECT Sus_ID, Use_ID, Sus_Name, Sus_Arrested FROM Suspect WHERE Use_ID IN " & ids, values).Columns("Use_ID"))
-                    combos("Sus_Arrested") = New Object() {New String() {"YES", "NO"}, "", ""}
+                    combos("Sus_Arrested") = New String() {"YES", "NO"}
                 End If
-                combos("K9_ID") = New Object() {GetTable(conn, "SELECT K9_ID, K9_Name FROM K9 WHERE User_ID = @p0", strUser(14)), "K9_Name", "K9_ID"}
             End If
 
             recBinding.DataSource = data
@@ -185,15 +184,22 @@ Partial Public Class RecsForm
         End Try
     End Sub
 
-    'Ids and export flags stay hidden; the columns in combos are picked from their list.
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click, btnDeleteDetail1.Click, btnDeleteDetail2.Click
+        Dim rows As BindingSource = CType(CType(CType(sender, Button).Tag, DataGridView).DataSource, BindingSource)
+        If rows.Current IsNot Nothing Then rows.RemoveCurrent()
+    End Sub
+
+    'Ids (but the K9 number of a record) and export flags stay hidden; the columns in combos are
+    'picked from their list.
     Private Sub ShowColumns(ByVal grid As DataGridView, ByVal table As DataTable)
         grid.AutoGenerateColumns = False
         For Each column As DataColumn In table.Columns
             Dim name As String = column.ColumnName
             Dim gridColumn As DataGridViewColumn
             If combos.ContainsKey(name) Then
-                gridColumn = New DataGridViewComboBoxColumn With {.DataSource = combos(name)(0), .DisplayMember = combos(name)(1), .ValueMember = combos(name)(2)}
-            ElseIf name.ToUpper().EndsWith("_ID") OrElse name = "Rec_Type" OrElse name.Contains("IsNew") OrElse name.Contains("Export") Then
+                gridColumn = New DataGridViewComboBoxColumn()
+                CType(gridColumn, DataGridViewComboBoxColumn).Items.AddRange(combos(name))
+            ElseIf (name.ToUpper().EndsWith("_ID") AndAlso name <> "K9_ID") OrElse name = "Rec_Type" OrElse name.Contains("IsNew") OrElse name.Contains("Export") Then
                 Continue For
             ElseIf column.DataType Is GetType(Boolean) Then
                 gridColumn = New DataGridViewCheckBoxColumn()

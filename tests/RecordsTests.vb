@@ -65,7 +65,8 @@ Public Class RecordsTests
                                    seen.AddRange(Shown(f, textColumn))
                                    Dim form = CType(f, RecsForm)
                                    form.grdRecords.Rows(0).Cells(textColumn).Value = "changed"
-                                   form.recBinding.RemoveAt(1)
+                                   form.recBinding.Position = 1
+                                   form.btnDelete.PerformClick()
                                    AddRow(form.btnNew).Cells(textColumn).Value = "added"
                                    SaveAndClose(f)
                                End Sub)
