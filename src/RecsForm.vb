@@ -63,10 +63,6 @@ Partial Public Class RecsForm
                 conn = ConnectK95()
                 data = New DataSet()
                 main = Fill(screen(1), "SELECT " & screen(6) & " FROM " & screen(1) & where, values)
-                'New rows get negative ids until saved; RowUpdated puts the stored id in.
-                main.Columns(0).AutoIncrement = True
-                main.Columns(0).AutoIncrementSeed = -1
-                main.Columns(0).AutoIncrementStep = -1
                 If recsScreenIndex <= 1 Then
                     data.Relations.Add("Activities", main.Columns(0), Fill("Activity", "SELECT Act_ID, Rec_Type, Rec_ID, Act_Date, Act_Type, Act_Weight FROM Activity WHERE Rec_Type = @p2 AND Rec_ID IN " & ids, values).Columns("Rec_ID"))
                 End If
@@ -113,6 +109,14 @@ Partial Public Class RecsForm
         Dim builder As New SqliteCommandBuilder(adapter)
         AddHandler adapter.RowUpdated, AddressOf adapter_RowUpdated
         adapter.Fill(data, table)
+        'New rows of the K95 tables get negative ids until saved; RowUpdated puts the stored id in.
+        With data.Tables(table).Columns(0)
+            If .DataType Is GetType(Long) Then
+                .AutoIncrement = True
+                .AutoIncrementSeed = -1
+                .AutoIncrementStep = -1
+            End If
+        End With
         data.Tables(table).ExtendedProperties("adapter") = adapter
         AddHandler data.Tables(table).TableNewRow, AddressOf table_NewRow
         Return data.Tables(table)
