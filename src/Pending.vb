@@ -1,15 +1,6 @@
 'Bare declarations of what later issues fill; each issue removes its own part.
 Imports Klik.Windows.Forms.v1.EntryLib
 
-'Issue 5: the record screens.
-Public Class RecsForm
-    Inherits Form
-End Class
-Public Class RecordStarter
-    Inherits Form
-    Friend cboRecordType As New ComboBox
-End Class
-
 'Issue 6: the maintenance screens.
 Public Class profiles
     Inherits Form
