@@ -493,7 +493,7 @@ Partial Public Class MainContainer
 
     End Sub
 
-    Private Sub BackupToKANINEWebServerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToKANINEWebServerToolStripMenuItem.Click
+    Private Sub BackupToKANINEWebServerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToKANINEWebServerToolStripMenuItem.Click, BackupToCYDERIAWebServerToolStripMenuItem.Click
 
         Dim msgResults As Windows.Forms.DialogResult = MessageBox.Show("This feature sends a zipped copy of your data to our secure online web servers. This backup data is replaced each time you perform this process. If you ever need to use this backed up data for record recovery, please contact support and we will assist you. Do you want to continue?", "Online Data Backup", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 

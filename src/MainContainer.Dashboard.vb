@@ -47,7 +47,7 @@ Partial Public Class MainContainer
             formLoaded = True
         Catch ex As Exception
             Logger.LogError(ex)
-            MessageBox.Show("KANINE 5.0 has encountered an error!" & ex.Message, "KANINE 5.0", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("The dashboard has encountered an error! " & ex.Message, "Dashboard", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ElModalBox1.Close()
             Me.Cursor = Cursors.Default
@@ -72,7 +72,7 @@ Partial Public Class MainContainer
             End Using
         Catch ex As Exception
             Logger.LogError(ex)
-            MessageBox.Show("KANINE 5.0 has encountered an error!" & ex.Message, "KANINE 5.0", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("The dashboard has encountered an error! " & ex.Message, "Dashboard", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -136,7 +136,7 @@ Partial Public Class MainContainer
             End If
         Catch ex As Exception
             Logger.LogError(ex)
-            MessageBox.Show("KANINE 5.0 has encountered an error!" & ex.Message, "KANINE 5.0", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("The dashboard has encountered an error! " & ex.Message, "Dashboard", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Me.Cursor = Cursors.Default
         End Try
