@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Reflection
 
 ''' <summary>
 ''' The online jobs of the main window against a store made from stubs/online/online.sql, the
@@ -226,22 +225,15 @@ Public Class OnlineTests
         End Try
     End Sub
 
-    'Backup to web server: fullBak (database tools issue) makes the two zips and sets
-    'mostRecK95BackPath; until it exists here, the zips are made by hand and the menu item's step
-    'after fullBak (onlineBackup) is run.
     <Test>
     Public Sub BackupToWebServerLeavesBothZipsOnTheFtpServer()
-        Dim folder As String = Path.GetDirectoryName(k95DbPath)
-        Dim names() As String = {"K95.mdb.zip", "DailyLog.mdb.zip"}
-        For Each name As String In names
-            File.WriteAllText(Path.Combine(folder, name), name & " " & Guid.NewGuid().ToString())
-        Next
         strUser(14) = "7"
-        mostRecK95BackPath = folder
-        GetType(MainContainer).GetMethod("onlineBackup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
+        Using d As New DialogDriver(Sub(f) DialogDriver.Click(f, "Yes"))
+            main.BackupToKANINEWebServerToolStripMenuItem.PerformClick()
+        End Using
         Using client As New WebClient()
-            For Each name As String In names
-                Assert.That(client.DownloadData("ftp://" & ftpServerIP & "/7_" & name), Iz.EqualTo(File.ReadAllBytes(Path.Combine(folder, name))))
+            For Each name As String In {"K95.mdb.zip", "DailyLog.mdb.zip"}
+                Assert.That(client.DownloadData("ftp://" & ftpServerIP & "/7_" & name), Iz.EqualTo(File.ReadAllBytes(Path.Combine(mostRecK95BackPath, name))))
             Next
         End Using
         Assert.That(main.ElProgress1.Visible, Iz.False)
