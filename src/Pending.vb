@@ -44,30 +44,6 @@ Public Class RecordStarter
     Friend cboRecordType As New ComboBox
 End Class
 
-'Issue 6: the maintenance screens.
-Public Class profiles
-    Inherits Form
-    Friend ElTab1 As New ELTab
-End Class
-Public Class Settings
-    Inherits Form
-End Class
-Public Class listMaint
-    Inherits Form
-End Class
-Public Class LinksManager
-    Inherits Form
-End Class
-Public Class NameBase
-    Inherits Form
-End Class
-Public Class Viewer
-    Inherits Form
-End Class
-Public Class K9Exp
-    Inherits Form
-End Class
-
 'Issue 7: database tools and local backup.
 Public Module DbTools
     Public Sub renumberRecords()

@@ -25,7 +25,9 @@ Public Module SettingsStore
             Using tx = conn.BeginTransaction()
                 For i As Integer = 0 To strK9Settings.Length - 1
                     Execute(conn, "INSERT OR REPLACE INTO K9Settings (Set_Index, Set_Str, Set_Bln, Set_Dte) VALUES (@p0, @p1, @p2, @p3)", i, strK9Settings(i), blnK9Settings(i), If(dteK9Settings(i) = Date.MinValue, Nothing, CType(dteK9Settings(i), Object)))
-                    Execute(conn, "INSERT OR REPLACE INTO UserSettings (User_ID, Set_Index, Set_Str, Set_Bln) VALUES (@p0, @p1, @p2, @p3)", CInt(strUser(14)), i, strUser(i), blnUser(i))
+                    'A right slot keeps the value in the database: rights are saved by profiles only
+                    'and read at the next start, so an edit of the signed-in user's own stays.
+                    Execute(conn, "INSERT INTO UserSettings (User_ID, Set_Index, Set_Str, Set_Bln) VALUES (@p0, @p1, @p2, @p3) ON CONFLICT (User_ID, Set_Index) DO UPDATE SET Set_Str = excluded.Set_Str, Set_Bln = CASE WHEN @p4 THEN Set_Bln ELSE excluded.Set_Bln END", CInt(strUser(14)), i, strUser(i), blnUser(i), Array.IndexOf(profiles.RightSlots, i) >= 0)
                 Next
                 tx.Commit()
             End Using

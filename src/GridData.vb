@@ -1,0 +1,36 @@
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' The maintenance screens' grids: one table of K95.mdb shown in a grid and its added, changed
+''' and removed rows saved back. The first column of each query is the table's key.
+''' </summary>
+Public Module GridData
+
+    Public Function FillGrid(ByVal grid As DataGridView, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Using conn = ConnectK95()
+            Dim table As DataTable = GetTable(conn, sql, values)
+            grid.DataSource = table
+            grid.Columns(0).Visible = False
+            For Each column As DataGridViewColumn In grid.Columns
+                column.HeaderText = column.HeaderText.Replace("_", " ")
+            Next
+            Return table
+        End Using
+    End Function
+
+    'tableSql selects the grid's columns from its table, with no condition.
+    Public Sub SaveGrid(ByVal grid As DataGridView, ByVal tableSql As String)
+        grid.EndEdit()
+        grid.BindingContext(grid.DataSource).EndCurrentEdit()
+        Dim table As DataTable = CType(grid.DataSource, DataTable)
+        'A new row left blank in every shown column (the grid's row for adding) is not saved.
+        Dim shown = grid.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).ToList()
+        Dim changes() As DataRow = table.Rows.Cast(Of DataRow)().Where(Function(r) r.RowState <> DataRowState.Unchanged AndAlso
+            Not (r.RowState = DataRowState.Added AndAlso shown.All(Function(c) r(c.DataPropertyName).ToString() = ""))).ToArray()
+        Using conn = ConnectK95(), adapter As New SqliteDataAdapter(NewCommand(conn, tableSql)), builder As New SqliteCommandBuilder(adapter)
+            builder.ConflictOption = ConflictOption.OverwriteChanges
+            adapter.Update(changes)
+        End Using
+    End Sub
+
+End Module
