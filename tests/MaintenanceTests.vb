@@ -207,7 +207,7 @@ Public Class MaintenanceTests
 
     <Test>
     Public Sub ViewerAddsShowsAndRemovesAFile()
-        Dim picture As String = Path.Combine(Path.GetTempPath(), "k95pic-" & Guid.NewGuid().ToString("N") & ".png")
+        Dim picture As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "k95pic-" & Guid.NewGuid().ToString("N"))).FullName, "dog.png")
         Using bmp As New Bitmap(20, 10)
             bmp.Save(picture, Imaging.ImageFormat.Png)
         End Using
@@ -220,7 +220,7 @@ Public Class MaintenanceTests
                 shown = v.picFile.Image
                 DialogDriver.Click(v, "Close")
             End Sub),
-            Sub(f) DialogDriver.Click(f, "Open"),
+            Later(Sub(f) DialogDriver.Click(f, "Open")),
             Later(Sub(f)
                       DialogDriver.Click(f, "Remove")
                       DialogDriver.Click(f, "Close")
