@@ -6,17 +6,27 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Module GridData
 
-    Public Function FillGrid(ByVal grid As DataGridView, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+    'The first hidden columns (the key, and a value the screen fills itself) are not shown.
+    Public Function FillGrid(ByVal grid As DataGridView, ByVal hidden As Integer, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Using conn = ConnectK95()
             Dim table As DataTable = GetTable(conn, sql, values)
+            grid.Tag = hidden
+            'The grid makes its columns again when it is first shown, so they are set up each time.
+            RemoveHandler grid.DataBindingComplete, AddressOf setColumns
+            AddHandler grid.DataBindingComplete, AddressOf setColumns
             grid.DataSource = table
-            grid.Columns(0).Visible = False
-            For Each column As DataGridViewColumn In grid.Columns
-                column.HeaderText = column.HeaderText.Replace("_", " ")
-            Next
+            setColumns(grid, EventArgs.Empty)
             Return table
         End Using
     End Function
+
+    Private Sub setColumns(ByVal sender As Object, ByVal e As EventArgs)
+        Dim grid As DataGridView = CType(sender, DataGridView)
+        For Each column As DataGridViewColumn In grid.Columns
+            column.Visible = column.Index >= CInt(grid.Tag)
+            column.HeaderText = column.DataPropertyName.Replace("_", " ")
+        Next
+    End Sub
 
     'tableSql selects the grid's columns from its table, with no condition.
     Public Sub SaveGrid(ByVal grid As DataGridView, ByVal tableSql As String)

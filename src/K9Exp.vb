@@ -6,7 +6,7 @@ Public Class K9Exp
 
     Private Sub K9Exp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            FillGrid(dgvExp, "SELECT K9_ID, K9_Name AS K9," &
+            FillGrid(dgvExp, 1, "SELECT K9_ID, K9_Name AS K9," &
                      " (SELECT COUNT(*) FROM Training t WHERE t.K9_ID = K9.K9_ID) AS [Training records]," &
                      " (SELECT ROUND(IFNULL(SUM(julianday(Tng_End) - julianday(Tng_Start)), 0) * 24, 2) FROM Training t WHERE t.K9_ID = K9.K9_ID) AS [Training hours]," &
                      " (SELECT COUNT(*) FROM Usage u WHERE u.K9_ID = K9.K9_ID) AS [Deployment records]," &

@@ -15,7 +15,7 @@ Public Class NameBase
     End Sub
 
     Private Sub showNames()
-        FillGrid(dgvNames, NamesSql & " WHERE Name_Last LIKE @p0 ORDER BY Name_Last, Name_First", txtSearch.Text & "%")
+        FillGrid(dgvNames, 1, NamesSql & " WHERE Name_Last LIKE @p0 ORDER BY Name_Last, Name_First", txtSearch.Text & "%")
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click

@@ -11,7 +11,7 @@ Public Class Viewer
     End Sub
 
     Private Sub showFiles()
-        FillGrid(dgvFiles, "SELECT File_ID, Rec_Type, Rec_ID, File_Desc, File_Path FROM Files WHERE @p0 = 'all' OR Rec_Type = @p0 ORDER BY File_ID", viewerFilter)
+        FillGrid(dgvFiles, 1, "SELECT File_ID, Rec_Type, Rec_ID, File_Desc, File_Path FROM Files WHERE @p0 = 'all' OR Rec_Type = @p0 ORDER BY File_ID", viewerFilter)
     End Sub
 
     Private Sub dgvFiles_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvFiles.SelectionChanged

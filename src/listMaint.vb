@@ -24,9 +24,8 @@ Public Class listMaint
     End Sub
 
     Private Sub showItems()
-        Dim table As DataTable = FillGrid(dgvItems, ListsSql & " WHERE List_Name = @p0 ORDER BY List_Item", cboListName.Text)
+        Dim table As DataTable = FillGrid(dgvItems, 2, ListsSql & " WHERE List_Name = @p0 ORDER BY List_Item", cboListName.Text)
         table.Columns("List_Name").DefaultValue = cboListName.Text
-        dgvItems.Columns("List_Name").Visible = False
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click

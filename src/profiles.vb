@@ -23,10 +23,9 @@ Public Class profiles
     End Sub
 
     Private Sub loadGrids()
-        FillGrid(dgvUsers, "SELECT User_ID, User_Name FROM Users ORDER BY User_ID")
-        Dim k9 As DataTable = FillGrid(dgvK9, "SELECT K9_ID, User_ID, K9_Name, K9_Breed FROM K9 WHERE User_ID = @p0 ORDER BY K9_Name", CInt(strUser(14)))
+        FillGrid(dgvUsers, 1, "SELECT User_ID, User_Name FROM Users ORDER BY User_ID")
+        Dim k9 As DataTable = FillGrid(dgvK9, 2, "SELECT K9_ID, User_ID, K9_Name, K9_Breed FROM K9 WHERE User_ID = @p0 ORDER BY K9_Name", CInt(strUser(14)))
         k9.Columns("User_ID").DefaultValue = CInt(strUser(14))
-        dgvK9.Columns("User_ID").Visible = False
     End Sub
 
     Private Sub ElTab1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ElTab1.SelectedIndexChanged
