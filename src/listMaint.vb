@@ -31,9 +31,7 @@ Public Class listMaint
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             SaveGrid(dgvItems, ListsSql)
-            Dim listName As String = cboListName.Text
-            fillNames()
-            cboListName.Text = listName
+            If Not cboListName.Items.Contains(cboListName.Text) Then cboListName.Items.Add(cboListName.Text)
             showItems()
         Catch ex As Exception
             Logger.LogError(ex)
