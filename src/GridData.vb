@@ -14,6 +14,10 @@ Public Module GridData
             'The grid makes its columns again when it is first shown, so they are set up each time.
             RemoveHandler grid.DataBindingComplete, AddressOf setColumns
             AddHandler grid.DataBindingComplete, AddressOf setColumns
+            'Rebinding a grid that was edited shows no rows unless it is emptied first.
+            grid.DataSource = Nothing
+            grid.Rows.Clear()
+            grid.Columns.Clear()
             grid.DataSource = table
             setColumns(grid, EventArgs.Empty)
             Return table
