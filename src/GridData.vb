@@ -32,6 +32,16 @@ Public Module GridData
         Next
     End Sub
 
+    'A new row is added by this (the screens' Add button), not by the grid's own row for adding,
+    'which here loses what is typed into it.
+    Public Sub AddRow(ByVal grid As DataGridView)
+        Dim table As DataTable = CType(grid.DataSource, DataTable)
+        table.Rows.Add(table.NewRow())
+        grid.Focus()
+        grid.CurrentCell = grid.Rows(grid.Rows.Count - 1).Cells(CInt(grid.Tag))
+        grid.BeginEdit(True)
+    End Sub
+
     'tableSql selects the grid's columns from its table, with no condition.
     Public Sub SaveGrid(ByVal grid As DataGridView, ByVal tableSql As String)
         grid.EndEdit()

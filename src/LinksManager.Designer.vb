@@ -4,6 +4,7 @@ Partial Class LinksManager
 
     Friend WithEvents dgvLinks As System.Windows.Forms.DataGridView
     Friend WithEvents ButtonPanel As System.Windows.Forms.Panel
+    Friend WithEvents btnAdd As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents btnSave As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents btnClose As Klik.Windows.Forms.v1.EntryLib.ELButton
 
@@ -11,13 +12,17 @@ Partial Class LinksManager
     Private Sub InitializeComponent()
         Me.dgvLinks = New System.Windows.Forms.DataGridView()
         Me.ButtonPanel = New System.Windows.Forms.Panel()
+        Me.btnAdd = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.btnSave = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.btnClose = New Klik.Windows.Forms.v1.EntryLib.ELButton()
 
         Me.dgvLinks.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvLinks.AllowUserToAddRows = False
         Me.dgvLinks.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.Controls.Add(Me.dgvLinks)
 
+        Me.btnAdd.Text = "Add"
+        Me.btnAdd.Dock = System.Windows.Forms.DockStyle.Left
         Me.btnSave.Text = "Save"
         Me.btnSave.Dock = System.Windows.Forms.DockStyle.Right
         Me.btnClose.Text = "Close"
@@ -25,6 +30,7 @@ Partial Class LinksManager
         Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.ButtonPanel.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.ButtonPanel.Height = 30
+        Me.ButtonPanel.Controls.Add(Me.btnAdd)
         Me.ButtonPanel.Controls.Add(Me.btnSave)
         Me.ButtonPanel.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.ButtonPanel)

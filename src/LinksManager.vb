@@ -9,6 +9,10 @@ Public Class LinksManager
         FillGrid(dgvLinks, 1, LinksSql & " ORDER BY Link_Name")
     End Sub
 
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        AddRow(dgvLinks)
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             SaveGrid(dgvLinks, LinksSql)

@@ -7,6 +7,7 @@ Partial Class NameBase
     Friend WithEvents txtSearch As System.Windows.Forms.TextBox
     Friend WithEvents TopPanel As System.Windows.Forms.Panel
     Friend WithEvents ButtonPanel As System.Windows.Forms.Panel
+    Friend WithEvents btnAdd As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents btnSave As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents btnClose As Klik.Windows.Forms.v1.EntryLib.ELButton
 
@@ -14,10 +15,12 @@ Partial Class NameBase
     Private Sub InitializeComponent()
         Me.dgvNames = New System.Windows.Forms.DataGridView()
         Me.ButtonPanel = New System.Windows.Forms.Panel()
+        Me.btnAdd = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.btnSave = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.btnClose = New Klik.Windows.Forms.v1.EntryLib.ELButton()
 
         Me.dgvNames.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvNames.AllowUserToAddRows = False
         Me.dgvNames.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.Controls.Add(Me.dgvNames)
 
@@ -36,6 +39,8 @@ Partial Class NameBase
         Me.TopPanel.Controls.Add(Me.txtSearch)
         Me.Controls.Add(Me.TopPanel)
 
+        Me.btnAdd.Text = "Add"
+        Me.btnAdd.Dock = System.Windows.Forms.DockStyle.Left
         Me.btnSave.Text = "Save"
         Me.btnSave.Dock = System.Windows.Forms.DockStyle.Right
         Me.btnClose.Text = "Close"
@@ -43,6 +48,7 @@ Partial Class NameBase
         Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.ButtonPanel.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.ButtonPanel.Height = 30
+        Me.ButtonPanel.Controls.Add(Me.btnAdd)
         Me.ButtonPanel.Controls.Add(Me.btnSave)
         Me.ButtonPanel.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.ButtonPanel)

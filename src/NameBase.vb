@@ -18,6 +18,10 @@ Public Class NameBase
         FillGrid(dgvNames, 1, NamesSql & " WHERE Name_Last LIKE @p0 ORDER BY Name_Last, Name_First", txtSearch.Text & "%")
     End Sub
 
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        AddRow(dgvNames)
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             SaveGrid(dgvNames, NamesSql)

@@ -28,6 +28,10 @@ Public Class listMaint
         table.Columns("List_Name").DefaultValue = cboListName.Text
     End Sub
 
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        AddRow(dgvItems)
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             SaveGrid(dgvItems, ListsSql)

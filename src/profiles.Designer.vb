@@ -11,6 +11,7 @@ Partial Class profiles
     Friend WithEvents clbRights As System.Windows.Forms.CheckedListBox
     Friend WithEvents dgvK9 As System.Windows.Forms.DataGridView
     Friend WithEvents ButtonPanel As System.Windows.Forms.Panel
+    Friend WithEvents btnAdd As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents btnSave As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents btnClose As Klik.Windows.Forms.v1.EntryLib.ELButton
 
@@ -25,11 +26,13 @@ Partial Class profiles
         Me.clbRights = New System.Windows.Forms.CheckedListBox()
         Me.dgvK9 = New System.Windows.Forms.DataGridView()
         Me.ButtonPanel = New System.Windows.Forms.Panel()
+        Me.btnAdd = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.btnSave = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.btnClose = New Klik.Windows.Forms.v1.EntryLib.ELButton()
 
         'Users: names only; a user is not removed here
         Me.dgvUsers.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvUsers.AllowUserToAddRows = False
         Me.dgvUsers.AllowUserToDeleteRows = False
         Me.dgvUsers.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.ElTabPage1.Controls.Add(Me.dgvUsers)
@@ -44,6 +47,7 @@ Partial Class profiles
 
         'The signed-in user's K9s
         Me.dgvK9.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvK9.AllowUserToAddRows = False
         Me.dgvK9.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.ElTabPage3.Controls.Add(Me.dgvK9)
 
@@ -52,6 +56,8 @@ Partial Class profiles
         Me.ElTab1.Controls.Add(Me.ElTabPage2)
         Me.ElTab1.Controls.Add(Me.ElTabPage3)
 
+        Me.btnAdd.Text = "Add"
+        Me.btnAdd.Dock = System.Windows.Forms.DockStyle.Left
         Me.btnSave.Text = "Save"
         Me.btnSave.Dock = System.Windows.Forms.DockStyle.Right
         Me.btnClose.Text = "Close"
@@ -59,6 +65,7 @@ Partial Class profiles
         Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.ButtonPanel.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.ButtonPanel.Height = 30
+        Me.ButtonPanel.Controls.Add(Me.btnAdd)
         Me.ButtonPanel.Controls.Add(Me.btnSave)
         Me.ButtonPanel.Controls.Add(Me.btnClose)
 

@@ -51,6 +51,12 @@ Public Class profiles
         clbRights.Enabled = True
     End Sub
 
+    'Adds a user on page 0, a K9 on page 2.
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        If ElTab1.SelectedTabPageIndex = 0 Then AddRow(dgvUsers)
+        If ElTab1.SelectedTabPageIndex = 2 Then AddRow(dgvK9)
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             SaveGrid(dgvUsers, "SELECT User_ID, User_Name FROM Users")

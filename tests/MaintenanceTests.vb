@@ -166,8 +166,10 @@ Public Class MaintenanceTests
             Sub(f)
                 Dim l = CType(f, listMaint)
                 l.cboListName.Text = "Breeds"
-                Rows(l.dgvItems).Rows.Add(Nothing, "Breeds", "Malinois")
-                Rows(l.dgvItems).Rows.Add(Nothing, "Breeds", "Shepherd")
+                For Each item In {"Malinois", "Shepherd"}
+                    DialogDriver.Click(l, "Add")
+                    l.dgvItems.EditingControl.Text = item
+                Next
                 DialogDriver.Click(l, "Save")
                 DialogDriver.Click(l, "Close")
             End Sub,
