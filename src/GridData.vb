@@ -47,11 +47,11 @@ Public Module GridData
         grid.EndEdit()
         grid.BindingContext(grid.DataSource).EndCurrentEdit()
         Dim table As DataTable = CType(grid.DataSource, DataTable)
-        'A row still being typed (here even after Enter) is committed too.
+        'Every row left in edit is ended, not only the current one.
         For Each rowView As DataRowView In table.DefaultView
             rowView.EndEdit()
         Next
-        'A new row left blank in every shown column (the grid's row for adding) is not saved.
+        'A row added and left blank in every shown column is not saved.
         Dim shown = grid.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).ToList()
         Dim changes() As DataRow = table.Rows.Cast(Of DataRow)().Where(Function(r) r.RowState <> DataRowState.Unchanged AndAlso
             Not (r.RowState = DataRowState.Added AndAlso shown.All(Function(c) r(c.DataPropertyName).ToString() = ""))).ToArray()
