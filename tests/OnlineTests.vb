@@ -162,7 +162,7 @@ Public Class OnlineTests
                                                        Assert.That(maint.ElTab1.SelectedTab.Text, Iz.EqualTo("Weather codes"))
                                                        Assert.That(maint.ElTabPage1.Text & ": " & String.Join(",", maint.ElListBox1.Items.Cast(Of Object)()), Iz.EqualTo("Certification Type: Patrol"))
                                                        Dim items = maint.lstWeatherCodes.Items.Cast(Of Klik.Windows.Forms.v1.EntryLib.ELListBoxItem)().ToList()
-                                                       Assert.That(items.Select(Function(i) i.Description), Iz.EqualTo({"Chicago", "Springfield"}))
+                                                       Assert.That(items.Select(Function(i) i.Description), Iz.EqualTo({"Chicago", "Los Angeles"}))
                                                        maint.lstWeatherCodes.SelectedItem = items.First(Function(i) i.Description = city)
                                                        DialogDriver.Click(f, buttonText)
                                                    End Sub)
@@ -176,9 +176,9 @@ Public Class OnlineTests
                            listMaint.Dispose()
                        End Using
                    End Sub
-        pick("Springfield", "OK")
+        pick("Los Angeles", "OK")
         pick("Chicago", "Cancel")
-        Assert.That(strUser(9) & " " & strUser(15), Iz.EqualTo("62701 Springfield"))
+        Assert.That(strUser(9) & " " & strUser(15), Iz.EqualTo("2442047 Los Angeles"))
     End Sub
 
     'Without the updater both update checks say so and bring the main window back.

@@ -17,7 +17,7 @@ INSERT INTO OnlineLists (Agency_ID, List_Name, List_Item) VALUES
   ('AG1001', 'Location', 'Training field'), ('AG1001', 'Certification Type', 'Patrol'),
   ('AG1002', 'Training Type', 'Article search');
 INSERT INTO WeatherCodes (Agency_ID, Code, City) VALUES
-  ('AG1001', '60601', 'Chicago'), ('AG1001', '62701', 'Springfield'), ('AG1002', '73301', 'Austin');
+  ('AG1001', '2379574', 'Chicago'), ('AG1001', '2442047', 'Los Angeles'), ('AG1002', '2357536', 'Austin');
 INSERT INTO ForumPosts (Agency_ID, User_Name, Post_Date, Post_Text) VALUES
   ('AG1001', 'admin', '2026-01-05 08:30:00', 'Welcome to the agency forum.'),
   ('AG1001', 'jsmith', '2026-02-10 17:45:00', 'New tracking lists are online.'),
