@@ -28,10 +28,6 @@ Namespace Klik.Windows.Forms.v1.EntryLib
             End Set
         End Property
 
-        Public Sub AddPage(page As ELTabPage)
-            Controls.Add(page)
-        End Sub
-
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             Dim page = TryCast(e.Control, ELTabPage)
