@@ -190,7 +190,15 @@ Partial Public Class RecsForm
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click, btnDeleteDetail1.Click, btnDeleteDetail2.Click
         Dim rows As BindingSource = CType(CType(CType(sender, Button).Tag, DataGridView).DataSource, BindingSource)
-        If rows.Current IsNot Nothing Then rows.RemoveCurrent()
+        If rows.Current Is Nothing Then Exit Sub
+        'A record's rows below it (the daily log's citations too) go with it.
+        Dim row As DataRow = CType(rows.Current, DataRowView).Row
+        For Each relation As DataRelation In row.Table.ChildRelations
+            For Each child As DataRow In row.GetChildRows(relation)
+                child.Delete()
+            Next
+        Next
+        rows.RemoveCurrent()
     End Sub
 
     'Ids (but the K9 number of a record) and export flags stay hidden; the columns in combos are

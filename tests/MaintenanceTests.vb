@@ -72,6 +72,10 @@ Public Class MaintenanceTests
         Assert.That(Value("SELECT COUNT(*) FROM UserSettings WHERE User_ID = @p0", id), Iz.EqualTo(44))
         Assert.That(Value("SELECT COUNT(*) FROM UserSettings WHERE User_ID = @p0 AND Set_Bln = 1 AND Set_Index IN (0, 4, 22)", id), Iz.EqualTo(0))
         Assert.That(Value("SELECT Set_Bln FROM UserSettings WHERE User_ID = @p0 AND Set_Index = 31", id), Iz.True)
+        Using s As New SignIn()
+            s.txtUserName.Text = "jdoe"
+            Assert.That(s.userId(), Iz.EqualTo(id), "the new user signs in with the empty password")
+        End Using
     End Sub
 
     <Test>

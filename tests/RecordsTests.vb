@@ -193,7 +193,7 @@ Public Class RecordsTests
     End Sub
 
     <Test>
-    Public Sub RowsUnderANewRecordAreSavedWithIt()
+    Public Sub RowsUnderARecordAreSavedAndDeletedWithIt()
         FreshDatabase()
         Dim d = OpenEntry("LOG", Sub(f)
                                      Dim form = CType(f, RecsForm)
@@ -216,6 +216,16 @@ Public Class RecordsTests
         Dim useId = Query("SELECT Use_ID FROM Usage").Rows(0)(0)
         Assert.That(Query("SELECT Rec_Type, Rec_ID, Act_Type FROM Activity").Rows(0).ItemArray, Iz.EqualTo({"U", useId, "Search"}))
         Assert.That(Query("SELECT Use_ID, Sus_Name, Sus_Arrested FROM Suspect").Rows(0).ItemArray, Iz.EqualTo({useId, "Doe", "NO"}))
+
+        For Each key In {"LOG", "USAGE"}
+            d = OpenEntry(key, Sub(f)
+                                   CType(f, RecsForm).btnDelete.PerformClick()
+                                   SaveAndClose(f)
+                               End Sub)
+            Assert.That(d.Messages, Iz.Empty)
+        Next
+        Assert.That(Query("SELECT COUNT(*) FROM Cite", True).Rows(0)(0), Iz.EqualTo(0), "no citation is left")
+        Assert.That(Query("SELECT (SELECT COUNT(*) FROM Activity) + (SELECT COUNT(*) FROM Suspect)").Rows(0)(0), Iz.EqualTo(0))
     End Sub
 
 End Class
