@@ -41,7 +41,7 @@ Partial Class Settings
         Me.btnClose = New Klik.Windows.Forms.v1.EntryLib.ELButton()
 
         Me.lblAgencyName.Text = "Agency name"
-        Me.lblExportPath.Text = "Export path (K95.mdb of the export)"
+        Me.lblExportPath.Text = "Export folder (holding the export's K95.mdb and DailyLog.mdb)"
         Me.lblImagePath.Text = "Custom image file"
         Me.lblTransparency.Text = "Custom image transparency (0-255)"
         Me.lblImageHeight.Text = "Custom image height"
@@ -54,6 +54,7 @@ Partial Class Settings
             boxes(i).Location = New System.Drawing.Point(235, 12 + i * 30)
             boxes(i).Width = 260
         Next
+        Me.lblExportPath.Height = 30
         Me.cbxUpdateCheck.Text = "Show the update check in the Help menu"
         Me.cbxCustomImage.Text = "Use the custom image on the main screen"
         Me.cbxOnlineResources.Text = "Allow connectivity to online resources"

@@ -27,9 +27,7 @@ Public Class USBexportFile
             ElseIf rdoBackup.Checked Then
                 MessageBox.Show("Your databases were backed up to " & zipDatabasesTo(folder), "USB tools")
             ElseIf rdoExportFile.Checked Then
-                Dim target As String = Path.Combine(folder, "K95.mdb")
-                If File.Exists(target) AndAlso MessageBox.Show("An export file is already in " & folder & ". Replace it?", "USB tools", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
-                File.Copy(k95DbPath, target, True)
+                File.Copy(k95DbPath, Path.Combine(folder, "K95.mdb"), True)
                 File.Copy(DailyLogDbPath(), Path.Combine(folder, "DailyLog.mdb"), True)
                 MessageBox.Show("The export file (K95.mdb and DailyLog.mdb) was written to " & folder, "USB tools")
             Else

@@ -14,6 +14,16 @@ Namespace Klik.Windows.Forms.v1.EntryLib
             _imageStyle = New LabelImageStyle(Me)
         End Sub
 
+        ' <br> in the text is a line break; no other markup is read.
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = If(value, "").Replace("<br>", vbCrLf)
+            End Set
+        End Property
+
         Public ReadOnly Property TextStyle As LabelTextStyle
             Get
                 Return _textStyle
