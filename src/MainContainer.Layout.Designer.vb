@@ -294,6 +294,7 @@ Partial Class MainContainer
         Me.txtWeatherTemp.Text = "N/A"
         Me.ElRichLabel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ElLabel12.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.ElLabel12.Height = 32
         Me.ElRichPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ElRichPanel1.Controls.Add(Me.ElRichLabel1)
         Me.ElRichPanel1.Controls.Add(Me.ElLabel12)
