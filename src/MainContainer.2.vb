@@ -11,8 +11,8 @@ Partial Public Class MainContainer
     Friend WithEvents BackupToKANINEWebServerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
-    ''' Returning False leaves the key unhandled, so after a menu click the focused control still
-    ''' receives the keystroke.
+    ''' Keys not listed here go to the base processing. For a listed key, returning False leaves it
+    ''' unhandled, so after a menu click the focused control still receives the keystroke.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Dim result As Boolean = False
@@ -31,6 +31,8 @@ Partial Public Class MainContainer
                 TrainingRecordToolStripMenuItem.PerformClick()
             Case Keys.Control Or Keys.D Or Keys.Alt
                 DeploymentRecordToolStripMenuItem.PerformClick()
+            Case Else
+                result = MyBase.ProcessCmdKey(msg, keyData)
         End Select
         Return result
     End Function

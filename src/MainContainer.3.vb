@@ -17,6 +17,7 @@ Partial Public Class MainContainer
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show("CYDERIA 5.0 has encountered an error!-  " & ex.Message, "CYDERIA 5.0", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
@@ -313,7 +314,7 @@ Partial Public Class MainContainer
         installationPath = FileInf.DirectoryName & "\Config"
         Try
             ' The current background image is disposed before the Config copy is replaced.
-            ' imageSetup at the end loads the new one.
+            ' imageSetup at the end loads the new one, or the old one again on cancel or error.
             If Not ElContainer3.BackgroundImageStyle.Image Is Nothing Then
                 ElContainer3.BackgroundImageStyle.Image.Dispose()
             End If
@@ -351,11 +352,12 @@ Partial Public Class MainContainer
                     strK9Settings(33) = .FileName
                     cbxUseCustomImage.Checked = True
                     imageSetup()
-                Else : Exit Sub
+                Else : imageSetup() : Exit Sub
                 End If
             End With
         Catch ex As Exception
             MessageBox.Show("CYDERIA 5.0 has encountered an error!" & ex.Message, "CYDERIA 5.0", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            imageSetup()
         Finally
             OpenFileDialog1.Dispose()
             FileInf = Nothing
@@ -507,14 +509,18 @@ Partial Public Class MainContainer
                             MessageBox.Show("Permission Denied. Please check with your system administrator for further information.")
                         End If
                     Case "C"
-                        RecType = "C"
-                        Dim Recsform As New RecsForm
-                        recsScreenIndex = 2
-                        Me.Opacity = 0
-                        Recsform.ShowDialog()
-                        Recsform.Dispose()
-                        Me.Opacity = 1
-                        RefreshRecent()
+                        If blnUser(28) Then
+                            RecType = "C"
+                            Dim Recsform As New RecsForm
+                            recsScreenIndex = 2
+                            Me.Opacity = 0
+                            Recsform.ShowDialog()
+                            Recsform.Dispose()
+                            Me.Opacity = 1
+                            RefreshRecent()
+                        Else
+                            MessageBox.Show("Permission Denied. Please check with your system administrator for further information.")
+                        End If
                 End Select
             End If
 

@@ -105,6 +105,7 @@ Partial Public Class MainContainer
                 "<br><br>After locating your local weather, note that there will be a number at the end of the URL in the web address bar at the top of the page. This number must be placed in the 'Location Code' field in the weather section at the top of this page. Once entered, click the 'Update Weather' button. " & _
                 "</font>" & "<br><br>"
 
+                txtWeatherTemp.Text = "N/A"
                 txtWeatherTemp.TextStyle.Font = New Font("Arial", 16, FontStyle.Bold)
 
             End If

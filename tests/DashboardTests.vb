@@ -146,6 +146,10 @@ Public Class DashboardTests
             Assert.That(File.Exists(Path.Combine(folder, "Config", "MainPic.png")))
             Assert.That(File.Exists(Path.Combine(folder, "Config", "ReportPic.png")))
             Assert.That(main.cbxUseCustomImage.Checked)
+            Using New DialogDriver(Sub(f) DialogDriver.Click(f, "Cancel"))
+                main.btnBrowseImage.PerformClick()
+            End Using
+            Assert.That(main.ElContainer3.BackgroundImageStyle.Image.Width, Iz.EqualTo(40), "image kept after a cancelled pick")
             main.txtTranparency.Text = "200"
             main.btnSearch.PerformClick()
             Assert.That(main.ElContainer3.BackgroundImageStyle.Alpha, Iz.EqualTo(200))

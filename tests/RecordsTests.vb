@@ -91,6 +91,17 @@ Public Class RecordsTests
             Assert.That(d.Messages, Iz.EqualTo({Denied}), entry.Item1)
             Assert.That(opened, Iz.False, entry.Item1)
         Next
+        Dim certOpened As Boolean = False
+        Using main As New MainContainer(), d As New DialogDriver(Sub(f)
+                                                                     certOpened = TypeOf f Is RecsForm
+                                                                     f.Close()
+                                                                 End Sub)
+            main.ElListBox6.Items.Add(New ELListBoxItem("C-1", "Certification 1", ""))
+            main.ElListBox6.SelectedIndex = 0
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.ElListBox6, New Object() {EventArgs.Empty})
+            Assert.That(d.Messages, Iz.EqualTo({Denied}), "recent certification")
+        End Using
+        Assert.That(certOpened, Iz.False, "recent certification")
     End Sub
 
     <Test>
