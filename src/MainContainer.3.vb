@@ -467,8 +467,8 @@ Partial Public Class MainContainer
             If ElListBox6.SelectedIndex <> -1 Then
                 ElModalBox1.Show(Me, waitContainer)
                 Application.DoEvents()
-                ' These are assigned before the record type is checked, so they stay set even when
-                ' permission is denied or the type matches no case below.
+                ' These are assigned before the record type is checked; the Finally clears the
+                ' filter when permission is denied or the type matches no case below.
                 bypassFilter = "recId"
                 ' The key holds the record type in its first character and the record id from the
                 ' third character on; Mid is 1-based, so the second character is skipped. A key of
@@ -528,6 +528,7 @@ Partial Public Class MainContainer
             Logger.LogError(ex)
             MessageBox.Show("CYDERIA 5.0 has encountered an error!" & ex.Message, "CYDERIA 5.0", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            bypassFilter = ""
             ElModalBox1.Close()
         End Try
     End Sub

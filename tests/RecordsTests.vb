@@ -101,6 +101,7 @@ Public Class RecordsTests
             GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.ElListBox6, New Object() {EventArgs.Empty})
             Assert.That(d.Messages, Iz.EqualTo({Denied}), "recent certification")
         End Using
+        Assert.That(bypassFilter, Iz.Empty, "recent certification")
         Assert.That(certOpened, Iz.False, "recent certification")
     End Sub
 
