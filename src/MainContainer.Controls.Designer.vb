@@ -30,9 +30,9 @@ Partial Class MainContainer
     Friend WithEvents btnBrowseImage As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents CustomImageSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnCancel As Klik.Windows.Forms.v1.EntryLib.ELButton
-    Friend WithEvents btnSearch As Klik.Windows.Forms.v1.EntryLib.ELButton
+    Friend WithEvents btnApply As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents ElLabel11 As Klik.Windows.Forms.v1.EntryLib.ELLabel
-    Friend WithEvents txtTranparency As System.Windows.Forms.TextBox
+    Friend WithEvents txtTransparency As System.Windows.Forms.TextBox
     Friend WithEvents btnView As Klik.Windows.Forms.v1.EntryLib.ELButton
     Friend WithEvents ContextView As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ImageViewerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -124,7 +124,7 @@ Partial Public Class MainContainer
                         ' Slot 36 is the width and slot 35 the height; non-numeric text throws
                         ' here and the Catch restores the default logo.
                         ElContainer3.BackgroundImageStyle.ImageSize = New System.Drawing.Size(CInt(strK9Settings(36)), CInt(strK9Settings(35)))
-                        ElContainer3.BackgroundImageStyle.Alpha = CInt(txtTranparency.Text)
+                        ElContainer3.BackgroundImageStyle.Alpha = CInt(txtTransparency.Text)
                     Else
                         ElContainer3.BackgroundImageStyle.Image = My.Resources.K9LogoGryWhiSm
                         ElContainer3.BackgroundImageStyle.ImageSize = New System.Drawing.Size(400, 300)

@@ -270,25 +270,25 @@ Partial Class MainContainer
         Me.ElLabel5 = New Klik.Windows.Forms.v1.EntryLib.ELLabel()
         Me.ElRichPanel1 = New Klik.Windows.Forms.v1.EntryLib.ELRichPanel()
         Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
-        Me.txtWeatherState = New Klik.Windows.Forms.v1.EntryLib.ELEntryBox()
-        Me.txtWeatherCIty = New Klik.Windows.Forms.v1.EntryLib.ELEntryBox()
+        Me.txtWeatherCode = New Klik.Windows.Forms.v1.EntryLib.ELEntryBox()
+        Me.txtWeatherCity = New Klik.Windows.Forms.v1.EntryLib.ELEntryBox()
         Me.btnUpdateWeather = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.txtWeatherTemp = New Klik.Windows.Forms.v1.EntryLib.ELLabel()
         Me.ElRichLabel1 = New Klik.Windows.Forms.v1.EntryLib.ELRichLabel()
         Me.ElLabel12 = New Klik.Windows.Forms.v1.EntryLib.ELLabel()
         Me.ElLabel5.Text = "Weather info"
         Me.ElLabel5.Dock = System.Windows.Forms.DockStyle.Top
-        Me.ToolTip1.SetToolTip(Me.txtWeatherState, "Location code (the button lists your agency's codes)")
-        Me.ToolTip1.SetToolTip(Me.txtWeatherCIty, "City")
+        Me.ToolTip1.SetToolTip(Me.txtWeatherCode, "Location code (the button lists your agency's codes)")
+        Me.ToolTip1.SetToolTip(Me.txtWeatherCity, "City")
         Me.btnUpdateWeather.Text = "Update weather"
         Me.btnUpdateWeather.AutoSize = True
-        Me.txtWeatherState.Width = 90
-        Me.txtWeatherCIty.Width = 100
+        Me.txtWeatherCode.Width = 90
+        Me.txtWeatherCity.Width = 100
         Me.TableLayoutPanel2.Dock = System.Windows.Forms.DockStyle.Top
         Me.TableLayoutPanel2.Height = 32
         Me.TableLayoutPanel2.RowCount = 1
         Me.TableLayoutPanel2.ColumnCount = 3
-        Me.TableLayoutPanel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtWeatherState, Me.txtWeatherCIty, Me.btnUpdateWeather})
+        Me.TableLayoutPanel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtWeatherCode, Me.txtWeatherCity, Me.btnUpdateWeather})
         Me.txtWeatherTemp.Dock = System.Windows.Forms.DockStyle.Top
         Me.txtWeatherTemp.Height = 60
         Me.txtWeatherTemp.Text = "N/A"
@@ -364,8 +364,8 @@ Partial Class MainContainer
         Me.ElLabel11 = New Klik.Windows.Forms.v1.EntryLib.ELLabel()
         Me.txtImageWidth = New System.Windows.Forms.TextBox()
         Me.txtImageHeight = New System.Windows.Forms.TextBox()
-        Me.txtTranparency = New System.Windows.Forms.TextBox()
-        Me.btnSearch = New Klik.Windows.Forms.v1.EntryLib.ELButton()
+        Me.txtTransparency = New System.Windows.Forms.TextBox()
+        Me.btnApply = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.btnCancel = New Klik.Windows.Forms.v1.EntryLib.ELButton()
         Me.ElLabel13.Text = "Custom image settings"
         Me.ElLabel13.SetBounds(8, 4, 350, 20)
@@ -386,17 +386,17 @@ Partial Class MainContainer
         Me.txtImageHeight.SetBounds(100, 48, 60, 22)
         Me.ElLabel11.Text = "Transparency"
         Me.ElLabel11.SetBounds(10, 78, 85, 20)
-        Me.txtTranparency.SetBounds(100, 76, 60, 22)
+        Me.txtTransparency.SetBounds(100, 76, 60, 22)
         Me.ElGroupBox3.Text = "Size and transparency (0-255)"
         Me.ElGroupBox3.SetBounds(186, 26, 175, 110)
-        Me.ElGroupBox3.Controls.AddRange(New System.Windows.Forms.Control() {Me.ElLabel9, Me.txtImageWidth, Me.ElLabel10, Me.txtImageHeight, Me.ElLabel11, Me.txtTranparency})
-        Me.btnSearch.Text = "Apply"
-        Me.btnSearch.SetBounds(186, 150, 80, 28)
+        Me.ElGroupBox3.Controls.AddRange(New System.Windows.Forms.Control() {Me.ElLabel9, Me.txtImageWidth, Me.ElLabel10, Me.txtImageHeight, Me.ElLabel11, Me.txtTransparency})
+        Me.btnApply.Text = "Apply"
+        Me.btnApply.SetBounds(186, 150, 80, 28)
         Me.btnCancel.Text = "Cancel"
         Me.btnCancel.SetBounds(276, 150, 80, 28)
         Me.ElContainer2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ElContainer2.SetBounds(325, 25, 369, 215)
-        Me.ElContainer2.Controls.AddRange(New System.Windows.Forms.Control() {Me.ElLabel13, Me.ElGroupBox2, Me.ElGroupBox3, Me.btnSearch, Me.btnCancel})
+        Me.ElContainer2.Controls.AddRange(New System.Windows.Forms.Control() {Me.ElLabel13, Me.ElGroupBox2, Me.ElGroupBox3, Me.btnApply, Me.btnCancel})
 
         'Wait box (shown over the window by ElModalBox1)
         Me.waitContainer = New Klik.Windows.Forms.v1.EntryLib.ELContainer()

@@ -67,9 +67,9 @@ Partial Public Class MainContainer
 
             ' With state or city empty, the panel text is left as it was, and the Finally block
             ' still restores the cursor.
-            If txtWeatherState.Text = "" Or txtWeatherCIty.Text = "" Then Exit Sub
+            If txtWeatherCode.Text = "" Or txtWeatherCity.Text = "" Then Exit Sub
 
-            getWeatherForNow(txtWeatherState.Text, txtWeatherCIty.Text)
+            getWeatherForNow(txtWeatherCode.Text, txtWeatherCity.Text)
 
             If WcurrentTemp <> "N/A" Then
 
@@ -84,7 +84,7 @@ Partial Public Class MainContainer
 
                 txtWeatherTemp.Text = strTemp & ("°")
                 txtWeatherTemp.TextStyle.Font = New Font("Arial", 38, FontStyle.Bold)
-                ElRichLabel1.Text = "<strong>" & "Weather conditions for " & txtWeatherCIty.Text & " " & txtWeatherState.Text & ", " & Wcountry & " <br>" & Wtime & "</strong>" & _
+                ElRichLabel1.Text = "<strong>" & "Weather conditions for " & txtWeatherCity.Text & " " & txtWeatherCode.Text & ", " & Wcountry & " <br>" & Wtime & "</strong>" & _
                 "<br><br>" & _
                 "<b>" & "Current Conditions:" & "</b><br>" & Wdescription & ", " & WcurrentTemp & "°" & "." & "<b><br>" & "<br></b>" & _
                 "<b>Wind:</b> " & WwindDir & " " & WwindSpeed & "<br>" & _
@@ -119,7 +119,7 @@ Partial Public Class MainContainer
             'Note: The XML weather feed returns a response that contains an error title if the locationID is not found
             If Wtitle = "City not found" Then
                 ElRichLabel1.Text = _
-                "Weather for " & txtWeatherCIty.Text & "," & txtWeatherState.Text & " was not located. This either indicates that Weather.com does not provide weather for the given area or that there was an error in the City and State provided."
+                "Weather for " & txtWeatherCity.Text & "," & txtWeatherCode.Text & " was not located. This either indicates that Weather.com does not provide weather for the given area or that there was an error in the City and State provided."
             Else
                 txtWeatherTemp.Text = "N/A"
                 ElRichLabel1.Text = "<strong>Unable to update</strong>" & "<font fontsize='13' forecolor='Red'><br><br>Please check to make sure that you have an internet connection and then click the 'Refresh Weather' button to try again. Or, you can close this window altogether by un-checking the 'Weather info' check box at the top of the screen.</font><br><br>"
@@ -356,10 +356,7 @@ Partial Public Class MainContainer
 
     End Sub
 
-    ''' <summary>
-    ''' Despite the name, this handler is wired to the button on txtWeatherState.
-    ''' </summary>
-    Private Sub txtWeatherZip_ButtonClick(ByVal sender As Object, ByVal e As Klik.Windows.Forms.v1.EntryLib.ELEntryBoxButtonClickEventArgs) Handles txtWeatherState.ButtonClick
+    Private Sub txtWeatherCode_ButtonClick(ByVal sender As Object, ByVal e As Klik.Windows.Forms.v1.EntryLib.ELEntryBoxButtonClickEventArgs) Handles txtWeatherCode.ButtonClick
         Try
 
             ' Result codes: 0 allowed, 1 connection failed, 2 unregistered, 3 online access turned
@@ -387,7 +384,7 @@ Partial Public Class MainContainer
                 ' unchanged.
                 If strUser(9) <> "" Then
 
-                    txtWeatherState.Text = strUser(9)
+                    txtWeatherCode.Text = strUser(9)
                     updateStatusbarInfo()
                     refreshWeather()
 

@@ -4,7 +4,7 @@ Imports System.IO
 
 Partial Public Class MainContainer
 
-    Private Sub btnManageLinks_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnManageLinks.Click
+    Private Sub btnManageLinks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnManageLinks.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim LinksForm As New LinksManager
@@ -267,18 +267,18 @@ Partial Public Class MainContainer
         blnK9Settings(24) = cbxUseCustomImage.Checked
         strK9Settings(35) = txtImageHeight.Text
         strK9Settings(36) = txtImageWidth.Text
-        strK9Settings(34) = txtTranparency.Text
+        strK9Settings(34) = txtTransparency.Text
         imageSetup()
-        ' This applies the panel's values just as btnSearch does, then hides the panel behind the
+        ' This applies the panel's values just as btnApply does, then hides the panel behind the
         ' other controls again.
         ElContainer2.SendToBack()
     End Sub
 
-    Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
+    Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         blnK9Settings(24) = cbxUseCustomImage.Checked
         strK9Settings(35) = txtImageHeight.Text
         strK9Settings(36) = txtImageWidth.Text
-        strK9Settings(34) = txtTranparency.Text
+        strK9Settings(34) = txtTransparency.Text
         imageSetup()
     End Sub
 

@@ -17,8 +17,8 @@ Partial Public Class MainContainer
 
     ''' <summary>Keeps the code and the city in the user's slots and refreshes the panel.</summary>
     Private Sub btnUpdateWeather_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateWeather.Click
-        strUser(9) = txtWeatherState.Text
-        strUser(15) = txtWeatherCIty.Text
+        strUser(9) = txtWeatherCode.Text
+        strUser(15) = txtWeatherCity.Text
         Me.Cursor = Cursors.WaitCursor
         refreshWeather()
     End Sub

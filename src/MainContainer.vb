@@ -27,7 +27,7 @@ Partial Public Class MainContainer
     Friend WithEvents lblUpdateStatus As Klik.Windows.Forms.v1.EntryLib.ELLabel
     Friend WithEvents SetBlankActWeightsTo0ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UpdateDeploymentArrestCountsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents txtWeatherState As Klik.Windows.Forms.v1.EntryLib.ELEntryBox
+    Friend WithEvents txtWeatherCode As Klik.Windows.Forms.v1.EntryLib.ELEntryBox
     Friend WithEvents InsertStandardProficiencyTypesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UpdateActivityDatesToRecordStartDatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NetworkBasedUpdatesCheckToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -42,11 +42,7 @@ Partial Public Class MainContainer
     Friend WithEvents ExternalNonInternetListDataImportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DownloadNowToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ClearYellowNavinGPSUnitNewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    ''' <summary>
-    ''' Names such as txtWeatherCIty and txtTranparency are used exactly as written in the Handles
-    ''' clauses and designer code. Any change to them has to be made in every place at once.
-    ''' </summary>
-    Friend WithEvents txtWeatherCIty As Klik.Windows.Forms.v1.EntryLib.ELEntryBox
+    Friend WithEvents txtWeatherCity As Klik.Windows.Forms.v1.EntryLib.ELEntryBox
     ''' <summary>
     ''' Starts as False for every new instance. Nothing in the constructor or Dispose changes it, so
     ''' any code that reads it sees False until something else sets it.

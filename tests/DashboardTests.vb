@@ -150,8 +150,8 @@ Public Class DashboardTests
                 main.btnBrowseImage.PerformClick()
             End Using
             Assert.That(main.ElContainer3.BackgroundImageStyle.Image.Width, Iz.EqualTo(40), "image kept after a cancelled pick")
-            main.txtTranparency.Text = "200"
-            main.btnSearch.PerformClick()
+            main.txtTransparency.Text = "200"
+            main.btnApply.PerformClick()
             Assert.That(main.ElContainer3.BackgroundImageStyle.Alpha, Iz.EqualTo(200))
             Assert.That(strK9Settings(34), Iz.EqualTo("200"))
             main.btnCancel.PerformClick()

@@ -138,7 +138,7 @@ Public Class OnlineTests
     'order 3 (online off), 1 (connection failed), 2 (unregistered: where an unregistered copy stops).
     <Test>
     Public Sub WeatherLocationButtonAnswersByTheResultCodeInOrder()
-        Dim button As Button = main.txtWeatherState.Controls.OfType(Of Button)().Single()
+        Dim button As Button = main.txtWeatherCode.Controls.OfType(Of Button)().Single()
         blnK9Settings(25) = False
         onlineDbConnectFailed = True
         AgencyId = "UNASSIGNED"

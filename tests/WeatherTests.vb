@@ -23,8 +23,8 @@ Public Class WeatherTests
     End Sub
 
     Private Sub UpdateWeather(ByVal code As String, ByVal city As String)
-        main.txtWeatherState.Text = code
-        main.txtWeatherCIty.Text = city
+        main.txtWeatherCode.Text = code
+        main.txtWeatherCity.Text = city
         main.btnUpdateWeather.PerformClick()
     End Sub
 
