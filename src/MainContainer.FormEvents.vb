@@ -105,9 +105,6 @@ Partial Public Class MainContainer
     End Sub
 
     Private Sub imageSetup()
-        Dim imgFile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(k95DbPath)
-        Dim defColor As New Color
-
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -128,18 +125,18 @@ Partial Public Class MainContainer
                     Else
                         ElContainer3.BackgroundImageStyle.Image = My.Resources.K9LogoGryWhiSm
                         ElContainer3.BackgroundImageStyle.ImageSize = New System.Drawing.Size(400, 300)
-                        ElContainer3.BackgroundImageStyle.FilterColor = defColor
+                        ElContainer3.BackgroundImageStyle.FilterColor = Color.Empty
                     End If
                 Else
                     ElContainer3.BackgroundImageStyle.Image = My.Resources.K9LogoGryWhiSm
                     ElContainer3.BackgroundImageStyle.ImageSize = New System.Drawing.Size(400, 300)
-                    ElContainer3.BackgroundImageStyle.FilterColor = defColor
+                    ElContainer3.BackgroundImageStyle.FilterColor = Color.Empty
                 End If
             End If
         Catch ex As Exception
             ElContainer3.BackgroundImageStyle.Image = My.Resources.K9LogoGryWhiSm
             ElContainer3.BackgroundImageStyle.ImageSize = New System.Drawing.Size(400, 300)
-            ElContainer3.BackgroundImageStyle.FilterColor = defColor
+            ElContainer3.BackgroundImageStyle.FilterColor = Color.Empty
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -164,9 +161,8 @@ Partial Public Class MainContainer
             ToolStripStatusLabel2.Text = strUser(10)
             updateStatusbarInfo()
 
-            ' The stored setting is cast through Point to build the Size; with a default of 0,0
-            ' the window comes up at its minimum size.
-            Me.Size = New System.Drawing.Size(CType(My.Settings.AppWindowSize, System.Drawing.Point))
+            ' With a default of 0,0 the window comes up at its minimum size.
+            Me.Size = My.Settings.AppWindowSize
         Catch ex As Exception
             MessageBox.Show("KANINE 5.0 has encountered an error!" & ex.Message, "KANINE 5.0", MessageBoxButtons.OK, MessageBoxIcon.Error)
             LogError(ex)
@@ -174,8 +170,6 @@ Partial Public Class MainContainer
     End Sub
 
     Private Sub updateStatusbarInfo()
-        Dim imgFile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(k95DbPath)
-        Dim k95updtPath As String = imgFile.DirectoryName & "\Updater\SYVITIXUpdaterModule.exe"
         Try
             AgencyLabel.Text = strK9Settings(1)
             TsUserName.Text = "User: " & strUser(0)

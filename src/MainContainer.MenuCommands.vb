@@ -62,7 +62,7 @@ Partial Public Class MainContainer
             WwindSpeed = ""
             WwindChill = ""
             WHumidity = ""
-            WSunrise = "'"
+            WSunrise = ""
             Wsunset = ""
 
             ' With state or city empty, the panel text is left as it was, and the Finally block
@@ -206,15 +206,15 @@ Partial Public Class MainContainer
                 quickNew = True
                 RecType = "T"
 
-                Dim s As New RecsForm
+                Dim Recsform As New RecsForm
                 recsScreenIndex = 1
                 ' Opacity 0 hides the main window without unloading it while the record form is
                 ' open.
                 Me.Opacity = 0
 
-                s.BringToFront()
-                s.ShowDialog()
-                s.Dispose()
+                Recsform.BringToFront()
+                Recsform.ShowDialog()
+                Recsform.Dispose()
                 Me.Opacity = 1
 
                 ' The recent list is rebuilt after the form closes, so a record saved there
@@ -243,15 +243,15 @@ Partial Public Class MainContainer
                 quickNew = True
                 RecType = "U"
 
-                Dim s As New RecsForm
+                Dim Recsform As New RecsForm
                 recsScreenIndex = 0
 
                 Me.Opacity = 0
 
-                s.BringToFront()
+                Recsform.BringToFront()
 
-                s.ShowDialog()
-                s.Dispose()
+                Recsform.ShowDialog()
+                Recsform.Dispose()
 
                 Me.Opacity = 1
                 RefreshRecent()
@@ -367,18 +367,18 @@ Partial Public Class MainContainer
 
                 Me.Cursor = Cursors.WaitCursor
 
-                Dim listMaint As New OnlinelistMaint
-                listMaint.Cursor = Cursors.WaitCursor
+                Dim onlineListForm As New OnlinelistMaint
+                onlineListForm.Cursor = Cursors.WaitCursor
 
                 ' The four tabs are hidden so the list dialog shows only the weather code list.
-                listMaint.ElTabPage1.Visible = False
-                listMaint.ElTabPage2.Visible = False
-                listMaint.ElTabPage3.Visible = False
-                listMaint.ElTabPage4.Visible = False
-                listMaint.ElLabel6.Text = "Your Agency's Weather Codes"
+                onlineListForm.ElTabPage1.Visible = False
+                onlineListForm.ElTabPage2.Visible = False
+                onlineListForm.ElTabPage3.Visible = False
+                onlineListForm.ElTabPage4.Visible = False
+                onlineListForm.ElLabel6.Text = "Your Agency's Weather Codes"
 
-                listMaint.ShowDialog()
-                listMaint.Dispose()
+                onlineListForm.ShowDialog()
+                onlineListForm.Dispose()
 
                 ' An empty strUser(9) after the dialog leaves the field and the weather panel
                 ' unchanged.
@@ -463,9 +463,6 @@ Partial Public Class MainContainer
 
     Private Sub transition(ByVal enableEffects As Boolean)
 
-        ' enableEffect is always True, so any True argument takes the second branch.
-        Dim enableEffect As Boolean = True
-
         Me.Cursor = Cursors.WaitCursor
 
         If enableEffects = False Then
@@ -474,7 +471,7 @@ Partial Public Class MainContainer
             hidePanel.BackColor = Color.Transparent
 
         Else
-            If enableEffects = enableEffect Then
+            If enableEffects = True Then
 
                 ' The panel is docked to fill and brought to the front, covering the whole form
                 ' during long operations.
@@ -680,12 +677,10 @@ Partial Public Class MainContainer
     ''' </summary>
     Public Function GetRemovableDrives() As String
 
-        Dim result As Boolean = False
         Try
             For Each item In My.Computer.FileSystem.Drives
                 ' IsReady skips removable drives with no media, such as an empty card reader.
                 If item.DriveType = IO.DriveType.Removable And item.IsReady Then
-                    result = True
                     Return item.Name
                 End If
             Next
