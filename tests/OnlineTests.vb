@@ -1,7 +1,7 @@
 Imports System.Net
 
 ''' <summary>
-''' The online jobs of the main window against a store made from stubs/online/online.sql, the
+''' The online functions of the main window against a store made from stubs/online/online.sql, the
 ''' updater stand-in and the FTP stand-in (127.0.0.1:2121, started by .ci/run or the README).
 ''' </summary>
 <TestFixture>
@@ -166,14 +166,14 @@ Public Class OnlineTests
                                                        maint.lstWeatherCodes.SelectedItem = items.First(Function(i) i.Description = city)
                                                        DialogDriver.Click(f, buttonText)
                                                    End Sub)
-                           Dim listMaint As New OnlinelistMaint
-                           listMaint.ElTabPage1.Visible = False
-                           listMaint.ElTabPage2.Visible = False
-                           listMaint.ElTabPage3.Visible = False
-                           listMaint.ElTabPage4.Visible = False
-                           listMaint.ElLabel6.Text = "Your Agency's Weather Codes"
-                           listMaint.ShowDialog()
-                           listMaint.Dispose()
+                           Dim onlineListForm As New OnlinelistMaint
+                           onlineListForm.ElTabPage1.Visible = False
+                           onlineListForm.ElTabPage2.Visible = False
+                           onlineListForm.ElTabPage3.Visible = False
+                           onlineListForm.ElTabPage4.Visible = False
+                           onlineListForm.ElLabel6.Text = "Your Agency's Weather Codes"
+                           onlineListForm.ShowDialog()
+                           onlineListForm.Dispose()
                        End Using
                    End Sub
         pick("Los Angeles", "OK")

@@ -6,8 +6,6 @@ Namespace Klik.Windows.Forms.v1.EntryLib
     Public Class ELListBox
         Inherits ListBox
 
-        Private _boldFont As Font
-        Private _smallFont As Font
 
         Public Sub New()
             DrawMode = DrawMode.OwnerDrawVariable
