@@ -65,7 +65,7 @@ Partial Public Class MainContainer
             WSunrise = ""
             Wsunset = ""
 
-            ' With state or city empty, the panel text is left as it was, and the Finally block
+            ' With the code or city empty, the panel text is left as it was, and the Finally block
             ' still restores the cursor.
             If txtWeatherCode.Text = "" Or txtWeatherCity.Text = "" Then Exit Sub
 
